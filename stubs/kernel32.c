@@ -55,10 +55,10 @@ int GetPrivateProfileStringA(const char *section, const char *key, const char *d
         if (l[0] == '[') inside = is_section(l, section);
         else if (inside && is_key(l, key, &value)) { found = value; break; }
     }
-    if (size <= 0) { if (f) fclose(f); return 0; }
+    if (f) fclose(f);
+    if (size <= 0) return 0;
     strncpy(buf, found, size - 1);
     buf[size - 1] = 0;
-    if (f) fclose(f);
     return (int)strlen(buf);
 }
 
