@@ -552,9 +552,9 @@ Public Class _f_VinMain
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         If flag_com Then
             If CheckBox1.Checked = True Then
-                Dim time As Long = CLng(TextBox1.Text)
-                ' Intervals under 11 ms are refused and the timer is not started.
-                If time < 11 Then
+                Dim time As Long
+                ' Intervals that are not a whole number or are under 11 ms are refused and the timer is not started.
+                If Not Long.TryParse(TextBox1.Text, time) OrElse time < 11 Then
                     command_information("定时时间太小，请更改。")
                     Exit Sub
                 End If

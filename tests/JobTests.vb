@@ -121,6 +121,10 @@ Public Class JobTests
         Assert.False(window.Timer1.Enabled)
         Assert.Equal("定时时间太小，请更改。", window.lb_receive.Items(0))
         window.CheckBox1.Checked = False
+        window.TextBox1.Text = ""
+        window.CheckBox1.Checked = True
+        Assert.False(window.Timer1.Enabled)
+        window.CheckBox1.Checked = False
         window.TextBox1.Text = "11"
         window.CheckBox1.Checked = True
         Assert.False(window.b_send.Enabled)
