@@ -6,8 +6,7 @@ Public Class Class_IniFile
     Private Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Int32, ByVal lpFileName As String) As Int32
 
     Public Function BZ_brarerix_ReadIni(ByVal Filepath As String, ByVal Section As String, ByVal Keyword As String, ByVal DefaultValue As String) As String
-        Dim temp As String = ""
-        temp = LSet(temp, 256)
+        Dim temp As String = LSet("", 256)
 
         GetPrivateProfileString(Section, Keyword, DefaultValue, temp, Len(temp), Filepath)
         ' The API ends the text with a null; the rest of the buffer is padding.
@@ -15,12 +14,9 @@ Public Class Class_IniFile
     End Function
 
     ''' <summary>
-    ''' DefaultValue is the value stored; zero means the write failed.
+    ''' Zero means the write failed.
     ''' </summary>
-    Public Function BZ_brarerix_WriteIni(ByVal Filepath As String, ByVal Section As String, ByVal Keyword As String, ByVal DefaultValue As String) As Int32
-        Dim ReturnSection As Int32
-        ReturnSection = WritePrivateProfileString(Section, Keyword, DefaultValue, Filepath)
-
-        Return ReturnSection
+    Public Function BZ_brarerix_WriteIni(ByVal Filepath As String, ByVal Section As String, ByVal Keyword As String, ByVal Value As String) As Int32
+        Return WritePrivateProfileString(Section, Keyword, Value, Filepath)
     End Function
 End Class
