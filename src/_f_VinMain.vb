@@ -107,8 +107,8 @@ Public Class _f_VinMain
                     ' empty port name makes Open throw; the Catch shows the message.
                     .BaudRate = ComboBox2.Text   '波特率
                     .DataBits = 8     '数据位
-                    .StopBits = 1     '停止位
-                    .Parity = 0       '校验位
+                    .StopBits = StopBits.One     '停止位
+                    .Parity = Parity.None       '校验位
                     .Open()           '打开主串口
                     If .IsOpen Then
                         flag_com = True
@@ -240,23 +240,19 @@ Public Class _f_VinMain
     ''' Scroll event.
     ''' </summary>
     Private Sub t_ch1_luminance_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_ch1_luminance.Scroll
-        Dim my_num As Integer = t_ch1_luminance.Value
-        c_ch1_luminance.Text = my_num
+        c_ch1_luminance.Text = t_ch1_luminance.Value
     End Sub
 
     Private Sub t_ch2_luminance_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_ch2_luminance.Scroll
-        Dim my_num As Integer = t_ch2_luminance.Value
-        c_ch2_luminance.Text = my_num
+        c_ch2_luminance.Text = t_ch2_luminance.Value
     End Sub
 
     Private Sub t_ch3_luminance_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_ch3_luminance.Scroll
-        Dim my_num As Integer = t_ch3_luminance.Value
-        c_ch3_luminance.Text = my_num
+        c_ch3_luminance.Text = t_ch3_luminance.Value
     End Sub
 
     Private Sub t_ch4_luminance_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_ch4_luminance.Scroll
-        Dim my_num As Integer = t_ch4_luminance.Value
-        c_ch4_luminance.Text = my_num
+        c_ch4_luminance.Text = t_ch4_luminance.Value
     End Sub
 
     Private Sub bt_ch1_open_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_ch1_open.Click
@@ -454,23 +450,19 @@ Public Class _f_VinMain
     End Sub
 
     Private Sub t_ch1_WorkTime_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_ch1_WorkTime.Scroll
-        Dim my_num As Integer = t_ch1_WorkTime.Value
-        c_ch1_WorkTime.Text = my_num
+        c_ch1_WorkTime.Text = t_ch1_WorkTime.Value
     End Sub
 
     Private Sub t_ch2_WorkTime_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_ch2_WorkTime.Scroll
-        Dim my_num As Integer = t_ch2_WorkTime.Value
-        c_ch2_WorkTime.Text = my_num
+        c_ch2_WorkTime.Text = t_ch2_WorkTime.Value
     End Sub
 
     Private Sub t_ch3_WorkTime_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_ch3_WorkTime.Scroll
-        Dim my_num As Integer = t_ch3_WorkTime.Value
-        c_ch3_WorkTime.Text = my_num
+        c_ch3_WorkTime.Text = t_ch3_WorkTime.Value
     End Sub
 
     Private Sub t_ch4_WorkTime_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t_ch4_WorkTime.Scroll
-        Dim my_num As Integer = t_ch4_WorkTime.Value
-        c_ch4_WorkTime.Text = my_num
+        c_ch4_WorkTime.Text = t_ch4_WorkTime.Value
     End Sub
 
     Private Sub bt_ch1_trigger_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_ch1_trigger.Click
@@ -647,7 +639,7 @@ Public Class _f_VinMain
             Try
                 Delay_ms(20)
                 If SerialPort1.BytesToRead > 0 Then
-                    data = SerialPort1.ReadExisting().ToString()
+                    data = SerialPort1.ReadExisting()
                     SerialPort1.DiscardInBuffer()
                     '------------按道理应该是只会执行一次的将buffer的所有数据读出。-----------------------
                 End If
@@ -674,13 +666,11 @@ Public Class _f_VinMain
             Try
                 Dim i As Short
                 Dim tx_ch As String
-                Dim out_string As Double
                 Delay_ms(20)
                 If SerialPort1.BytesToRead > 0 Then
-                    data = SerialPort1.ReadExisting().ToString()
+                    data = SerialPort1.ReadExisting()
                     tx_ch = Mid(data, 14, 1)
-                    out_string = Val(Mid(data, 16, 3))
-                    i = out_string
+                    i = Val(Mid(data, 16, 3))
                     If tx_ch = "1" Then
                         t_ch1_luminance.Value = i
                         ' Setting the combo text selects that item and raises its
@@ -722,13 +712,11 @@ Public Class _f_VinMain
             Try
                 Dim i As Short
                 Dim tx_ch As String
-                Dim out_string As Double
                 Delay_ms(20)
                 If SerialPort1.BytesToRead > 0 Then
-                    data = SerialPort1.ReadExisting().ToString()
+                    data = SerialPort1.ReadExisting()
                     tx_ch = Mid(data, 14, 1)
-                    out_string = Val(Mid(data, 16, 3))
-                    i = out_string
+                    i = Val(Mid(data, 16, 3))
                     If tx_ch = "1" Then
                         t_ch1_WorkTime.Value = i
                         c_ch1_WorkTime.Text = i
