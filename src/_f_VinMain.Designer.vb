@@ -111,10 +111,10 @@ Partial Class _f_VinMain
         Me.TextBox2 = New System.Windows.Forms.TextBox()
         Me.Button2 = New System.Windows.Forms.Button()
         Me.bt_SAC = New System.Windows.Forms.Button()
-        Me.bt_GMHNB = New System.Windows.Forms.Button()
+        Me.bt_SAVE = New System.Windows.Forms.Button()
         Me.bt_GT = New System.Windows.Forms.Button()
         Me.bt_RSTPT = New System.Windows.Forms.Button()
-        Me.bt_RSTHT = New System.Windows.Forms.Button()
+        Me.bt_RSTAT = New System.Windows.Forms.Button()
         Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
         Me.StatusStrip1.SuspendLayout()
         Me.TabControl1.SuspendLayout()
@@ -872,10 +872,10 @@ Partial Class _f_VinMain
         Me.GroupBox4.Controls.Add(Me.TextBox2)
         Me.GroupBox4.Controls.Add(Me.Button2)
         Me.GroupBox4.Controls.Add(Me.bt_SAC)
-        Me.GroupBox4.Controls.Add(Me.bt_GMHNB)
+        Me.GroupBox4.Controls.Add(Me.bt_SAVE)
         Me.GroupBox4.Controls.Add(Me.bt_GT)
         Me.GroupBox4.Controls.Add(Me.bt_RSTPT)
-        Me.GroupBox4.Controls.Add(Me.bt_RSTHT)
+        Me.GroupBox4.Controls.Add(Me.bt_RSTAT)
         Me.GroupBox4.ForeColor = System.Drawing.Color.Blue
         Me.GroupBox4.Location = New System.Drawing.Point(178, 32)
         Me.GroupBox4.Name = "GroupBox4"
@@ -911,14 +911,14 @@ Partial Class _f_VinMain
         Me.bt_SAC.Text = "报警清除"
         Me.bt_SAC.UseVisualStyleBackColor = True
         '
-        'bt_GMHNB
+        'bt_SAVE
         '
-        Me.bt_GMHNB.Location = New System.Drawing.Point(280, 16)
-        Me.bt_GMHNB.Name = "bt_GMHNB"
-        Me.bt_GMHNB.Size = New System.Drawing.Size(137, 51)
-        Me.bt_GMHNB.TabIndex = 8
-        Me.bt_GMHNB.Text = "保存参数"
-        Me.bt_GMHNB.UseVisualStyleBackColor = True
+        Me.bt_SAVE.Location = New System.Drawing.Point(280, 16)
+        Me.bt_SAVE.Name = "bt_SAVE"
+        Me.bt_SAVE.Size = New System.Drawing.Size(137, 51)
+        Me.bt_SAVE.TabIndex = 8
+        Me.bt_SAVE.Text = "保存参数"
+        Me.bt_SAVE.UseVisualStyleBackColor = True
         '
         'bt_GT
         '
@@ -938,14 +938,14 @@ Partial Class _f_VinMain
         Me.bt_RSTPT.Text = "恢复出厂"
         Me.bt_RSTPT.UseVisualStyleBackColor = True
         '
-        'bt_RSTHT
+        'bt_RSTAT
         '
-        Me.bt_RSTHT.Location = New System.Drawing.Point(6, 15)
-        Me.bt_RSTHT.Name = "bt_RSTHT"
-        Me.bt_RSTHT.Size = New System.Drawing.Size(137, 52)
-        Me.bt_RSTHT.TabIndex = 5
-        Me.bt_RSTHT.Text = "重启控制器"
-        Me.bt_RSTHT.UseVisualStyleBackColor = True
+        Me.bt_RSTAT.Location = New System.Drawing.Point(6, 15)
+        Me.bt_RSTAT.Name = "bt_RSTAT"
+        Me.bt_RSTAT.Size = New System.Drawing.Size(137, 52)
+        Me.bt_RSTAT.TabIndex = 5
+        Me.bt_RSTAT.Text = "重启控制器"
+        Me.bt_RSTAT.UseVisualStyleBackColor = True
         '
         'Timer2
         '
@@ -1082,10 +1082,10 @@ Partial Class _f_VinMain
     Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
     Friend WithEvents bt_SAC As System.Windows.Forms.Button
-    Friend WithEvents bt_GMHNB As System.Windows.Forms.Button
+    Friend WithEvents bt_SAVE As System.Windows.Forms.Button
     Friend WithEvents bt_GT As System.Windows.Forms.Button
     Friend WithEvents bt_RSTPT As System.Windows.Forms.Button
-    Friend WithEvents bt_RSTHT As System.Windows.Forms.Button
+    Friend WithEvents bt_RSTAT As System.Windows.Forms.Button
     Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents Timer2 As System.Windows.Forms.Timer

@@ -754,7 +754,7 @@ Public Class _f_VinMain
         TabControl1.Enabled = en
     End Sub
 
-    Private Sub bt_RSTHT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_RSTHT.Click
+    Private Sub bt_RSTAT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_RSTAT.Click
         If flag_com Then
             SerialPort1.Write("RSTAT," & jihao & vbCrLf) '写入命令
             Delay_ms(30)
@@ -786,7 +786,7 @@ Public Class _f_VinMain
         End If
     End Sub
 
-    Private Sub bt_GMHNB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_GMHNB.Click
+    Private Sub bt_SAVE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_SAVE.Click
         If flag_com Then
             ' Unlike the other commands, this one carries no jihao address.
             SerialPort1.Write("LMD,SAVE," & vbCrLf) '写入命令

@@ -138,7 +138,7 @@ Public Class JobTests
     <Fact>
     Public Sub SystemButtons_SendAndLogTheReplies()
         Dim window As _f_VinMain = Connect()
-        For Each button As Button In {window.bt_RSTHT, window.bt_RSTPT, window.bt_GT, window.bt_SAC, window.bt_GMHNB}
+        For Each button As Button In {window.bt_RSTAT, window.bt_RSTPT, window.bt_GT, window.bt_SAC, window.bt_SAVE}
             Click(button)
         Next
         For Each command As String In {"RSTAT,00", "LMD,RSTPT,00,", "GT,00", "SAC,00", "LMD,SAVE,"}
