@@ -69,16 +69,16 @@ Public Class Class_LogFile
         ' rebuilt on the next entry.
         System.IO.Directory.CreateDirectory(LogFile_address)
 
-        Dim strAppendWelcome As String '类型
+        Dim strLogType As String '类型
         Select Case LogTypes
-            Case 0 : strAppendWelcome = "<NaN>" '未知
-            Case 1 : strAppendWelcome = "<Software Operation Log>"
-            Case 2 : strAppendWelcome = "<Hardware Fault Log>"
-            Case 3 : strAppendWelcome = "<Software Error Log>"
-            Case 4 : strAppendWelcome = "<Logic Error Log>"
-            Case Else : strAppendWelcome = "<>"
+            Case 0 : strLogType = "<NaN>" '未知
+            Case 1 : strLogType = "<Software Operation Log>"
+            Case 2 : strLogType = "<Hardware Fault Log>"
+            Case 3 : strLogType = "<Software Error Log>"
+            Case 4 : strLogType = "<Logic Error Log>"
+            Case Else : strLogType = "<>"
         End Select
-        LogContent = "<" & gs_ComputeNamer & ">\<" & gs_UserName & ">\<" & gs_RunTime_ms & ">\<" & strTime & ">\" & strAppendWelcome & "\" & LogContent & "\"
+        LogContent = "<" & gs_ComputeNamer & ">\<" & gs_UserName & ">\<" & gs_RunTime_ms & ">\<" & strTime & ">\" & strLogType & "\" & LogContent & "\"
         ' True appends, creating the file when absent; closing after each entry keeps the file
         ' free between calls, and an I/O error is thrown, not returned.
         Dim sw As New System.IO.StreamWriter(LogFile_address & LogFile, True)
@@ -95,16 +95,16 @@ Public Class Class_LogFile
         strTime = Date.Now.Hour.ToString + ":" + Date.Now.Minute.ToString + ":" + Date.Now.Second.ToString + ":" + (Date.Now.Millisecond.ToString) '输出时间
         System.IO.Directory.CreateDirectory(LogFile_address)
 
-        Dim strAppendWelcome As String '类型
+        Dim strLogType As String '类型
         Select Case LogTypes
-            Case 0 : strAppendWelcome = "<NaN>" '未知
-            Case 1 : strAppendWelcome = "<Software Operation Log>"
-            Case 2 : strAppendWelcome = "<Hardware Fault Log>"
-            Case 3 : strAppendWelcome = "<Software Error Log>"
-            Case 4 : strAppendWelcome = "<Logic Error Log>"
-            Case Else : strAppendWelcome = "<>"
+            Case 0 : strLogType = "<NaN>" '未知
+            Case 1 : strLogType = "<Software Operation Log>"
+            Case 2 : strLogType = "<Hardware Fault Log>"
+            Case 3 : strLogType = "<Software Error Log>"
+            Case 4 : strLogType = "<Logic Error Log>"
+            Case Else : strLogType = "<>"
         End Select
-        LogContent = "<" & gs_UserName & ">\<" & gs_RunTime_ms & ">\<" & strTime & ">\" & strAppendWelcome & "\" & LogContent & "\"
+        LogContent = "<" & gs_UserName & ">\<" & gs_RunTime_ms & ">\<" & strTime & ">\" & strLogType & "\" & LogContent & "\"
         Dim sw As New System.IO.StreamWriter(LogFile_address & LogFile, True)
         sw.WriteLine(LogContent)
         sw.Flush()  ' 清除缓冲区往文件中写入记录
@@ -119,16 +119,16 @@ Public Class Class_LogFile
         strTime = Date.Now.Hour.ToString + ":" + Date.Now.Minute.ToString + ":" + Date.Now.Second.ToString + ":" + (Date.Now.Millisecond.ToString) '输出时间
         System.IO.Directory.CreateDirectory(LogFile_address)
 
-        Dim strAppendWelcome As String '类型
+        Dim strLogType As String '类型
         Select Case LogTypes
-            Case 0 : strAppendWelcome = "<NaN>" '未知
-            Case 1 : strAppendWelcome = "<Software Operation Log>"
-            Case 2 : strAppendWelcome = "<Hardware Fault Log>"
-            Case 3 : strAppendWelcome = "<Software Error Log>"
-            Case 4 : strAppendWelcome = "<Logic Error Log>"
-            Case Else : strAppendWelcome = "<>"
+            Case 0 : strLogType = "<NaN>" '未知
+            Case 1 : strLogType = "<Software Operation Log>"
+            Case 2 : strLogType = "<Hardware Fault Log>"
+            Case 3 : strLogType = "<Software Error Log>"
+            Case 4 : strLogType = "<Logic Error Log>"
+            Case Else : strLogType = "<>"
         End Select
-        LogContent = "<" & gs_RunTime_ms & ">\<" & strTime & ">\" & strAppendWelcome & "\" & LogContent & "\"
+        LogContent = "<" & gs_RunTime_ms & ">\<" & strTime & ">\" & strLogType & "\" & LogContent & "\"
         Dim sw As New System.IO.StreamWriter(LogFile_address & LogFile, True)
         sw.WriteLine(LogContent)
         sw.Flush()  ' 清除缓冲区往文件中写入记录
@@ -143,16 +143,16 @@ Public Class Class_LogFile
         strTime = Date.Now.Hour.ToString + ":" + Date.Now.Minute.ToString + ":" + Date.Now.Second.ToString + ":" + (Date.Now.Millisecond.ToString) '输出时间
         System.IO.Directory.CreateDirectory(LogFile_address)
 
-        Dim strAppendWelcome As String '类型
+        Dim strLogType As String '类型
         Select Case LogTypes
-            Case 0 : strAppendWelcome = "<NaN>" '未知
-            Case 1 : strAppendWelcome = "<Software Operation Log>"
-            Case 2 : strAppendWelcome = "<Hardware Fault Log>"
-            Case 3 : strAppendWelcome = "<Software Error Log>"
-            Case 4 : strAppendWelcome = "<Logic Error Log>"
-            Case Else : strAppendWelcome = "<>"
+            Case 0 : strLogType = "<NaN>" '未知
+            Case 1 : strLogType = "<Software Operation Log>"
+            Case 2 : strLogType = "<Hardware Fault Log>"
+            Case 3 : strLogType = "<Software Error Log>"
+            Case 4 : strLogType = "<Logic Error Log>"
+            Case Else : strLogType = "<>"
         End Select
-        LogContent = "<" & strTime & ">\" & strAppendWelcome & "\" & LogContent & "\"
+        LogContent = "<" & strTime & ">\" & strLogType & "\" & LogContent & "\"
         Dim sw As New System.IO.StreamWriter(LogFile_address & LogFile, True)
         sw.WriteLine(LogContent)
         sw.Flush()  ' 清除缓冲区往文件中写入记录
