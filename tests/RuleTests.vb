@@ -1,5 +1,5 @@
 ''' <summary>
-''' The rules the jobs rest on: value padding, reply checks, readback parsing, log caps, the INI
+''' The rules the features rest on: value padding, reply checks, readback parsing, log caps, the INI
 ''' file and the connect errors.
 ''' </summary>
 Public Class RuleTests

@@ -1,8 +1,8 @@
 ''' <summary>
-''' One test a job of the main window, driven through its own controls against the controller
-''' stand-in.
+''' One test for each feature of the main window, driven through its own controls against the
+''' controller stand-in.
 ''' </summary>
-Public Class JobTests
+Public Class FeatureTests
     Inherits Rig
 
     <Fact>
